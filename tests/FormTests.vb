@@ -21,6 +21,35 @@ Public Class FormTests
         Find(Of Button)(form, "btnCompute").PerformClick()
     End Sub
 
+    ' While Active, sends requests for localhost to a closed port instead.
+    Private Class Unreachable
+        Implements Net.IWebRequestCreate
+        Public Shared Active As Boolean
+        Public Function Create(ByVal uri As Uri) As Net.WebRequest Implements Net.IWebRequestCreate.Create
+            Return Net.WebRequest.CreateDefault(If(Active, New Uri("http://127.0.0.1:9/"), uri))
+        End Function
+    End Class
+
+    ' Runs the action, closes the dialog it shows and returns that dialog's caption.
+    Private Shared Function DialogCaption(ByVal action As Action) As String
+        Dim caption As String = Nothing
+        Dim closer As New Timer With {.Interval = 200}
+        AddHandler closer.Tick, Sub()
+                                    For Each open As Form In Application.OpenForms
+                                        If TypeOf open IsNot frmMain Then
+                                            caption = open.Text
+                                            open.Close()
+                                            closer.Stop()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+        closer.Start()
+        action()
+        closer.Stop()
+        Return caption
+    End Function
+
     <Fact>
     Public Sub LoadFillsGridWithPublishers()
         Dim expected As New DataSet
@@ -32,6 +61,17 @@ Public Class FormTests
                 Assert.Equal(expected.Tables("publishers").Rows(i).ItemArray, shown.Tables("publishers").Rows(i).ItemArray)
             Next
         End Using
+        ' With the service unreachable, Load reports the failure and the form opens with an empty grid.
+        Net.WebRequest.RegisterPrefix("http://localhost/", New Unreachable)
+        Unreachable.Active = True
+        Try
+            Dim form As frmMain = Nothing
+            Assert.Equal("Error", DialogCaption(Sub() form = OpenForm()))
+            Assert.Null(Find(Of DataGrid)(form, "dgrPublisher").DataSource)
+            form.Dispose()
+        Finally
+            Unreachable.Active = False
+        End Try
     End Sub
 
     <Fact>
@@ -51,20 +91,7 @@ Public Class FormTests
         Using form = OpenForm()
             Compute(form, "100", "10", "radEight")
             Find(Of TextBox)(form, "txtDiscount").Text = "ten"
-            Dim caption As String = Nothing
-            Dim closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each open As Form In Application.OpenForms
-                                            If open IsNot form Then
-                                                caption = open.Text
-                                                open.Close()
-                                                closer.Stop()
-                                                Exit For
-                                            End If
-                                        Next
-                                    End Sub
-            closer.Start()
-            Find(Of Button)(form, "btnCompute").PerformClick()
+            Dim caption = DialogCaption(Sub() Find(Of Button)(form, "btnCompute").PerformClick())
             Assert.Equal("Error", caption)
             Assert.Equal("97.20", Find(Of TextBox)(form, "txtTotal").Text)
             Assert.True(Find(Of TextBox)(form, "txtSalePrice").ReadOnly)

@@ -18,9 +18,13 @@ Public Class frmMain
 
         'This code will instantiate a new service object
         Dim objWS As New Service1
-        ' The form waits on this synchronous call during Load, and nothing here catches a failed
-        ' call.
-        dgrPublisher.DataSource = objWS.DbConnect
+        ' The form waits on this synchronous call during Load; a failed call is reported and leaves
+        ' the grid empty.
+        Try
+            dgrPublisher.DataSource = objWS.DbConnect
+        Catch e1 As Exception
+            MessageBox.Show("Unknown error has occured: " & e1.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
     End Sub
 
@@ -38,7 +42,7 @@ Public Class frmMain
         Dim objWS As New Service1
 
         ' CDec throws on empty or non-numeric text; the catch then shows the message and leaves
-        ' txtTotal unchanged.
+        ' txtTotal and the fields' lock as they were.
         Try
 
             'This code will assign the tax rate based upon
@@ -82,14 +86,14 @@ Public Class frmMain
 
         Catch e1 As Exception
             MessageBox.Show("Unknown error has occured: " & e1.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         'this code will set the text box values to readonly
         'since a computation has already taken place
 
         txtSalePrice.ReadOnly = True
-        ' This runs after the Try, so both fields lock even when the call or a conversion failed;
-        ' only Clear unlocks them.
+        ' Only a successful computation reaches here; Clear unlocks the fields.
         txtDiscount.ReadOnly = True
 
     End Sub
