@@ -91,8 +91,7 @@ Public Class FormTests
         Using form = OpenForm()
             Compute(form, "100", "10", "radEight")
             Find(Of TextBox)(form, "txtDiscount").Text = "ten"
-            Dim caption = DialogCaption(Sub() Find(Of Button)(form, "btnCompute").PerformClick())
-            Assert.Equal("Error", caption)
+            Assert.Equal("Error", DialogCaption(Sub() Find(Of Button)(form, "btnCompute").PerformClick()))
             Assert.Equal("97.20", Find(Of TextBox)(form, "txtTotal").Text)
             Assert.True(Find(Of TextBox)(form, "txtSalePrice").ReadOnly)
             Assert.True(Find(Of TextBox)(form, "txtDiscount").ReadOnly)
